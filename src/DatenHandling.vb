@@ -1,0 +1,150 @@
+Module DatenHandling
+
+    ''' <summary>
+    ''' Only pTyp 2, 3 and 4 produce text. Types 1 and 5 to 8 return an empty string, and any other
+    ''' type returns "undefined".
+    ''' </summary>
+    Public Function ConvertDataField(ByVal pData As String, ByVal pTyp As Integer) As String
+        Dim AStr As String
+        Dim ATime As String
+        Dim Tag As String
+        Dim Monat As String
+        Dim Jahr As String
+        Dim Stunde As String
+        Dim Minute As String
+        Dim Sekunde As String
+
+        Dim pNewData As String = ""
+
+        Select Case pTyp
+            Case 1 ' Binär
+            Case 2 ' Date
+
+                ' Each character is read as a raw byte value, not a digit. ASCII turns characters
+                ' above 127 into 63 ('?'). pData needs at least 7 characters, or the indexing
+                ' below throws.
+                Dim bArray() As Byte = System.Text.Encoding.ASCII.GetBytes(pData)
+
+                ' "00" pads to two digits: 5 gives "05". Values of 100 or more give three digits.
+                Jahr = bArray(0).ToString("00")
+                Monat = bArray(1).ToString("00")
+                Tag = bArray(2).ToString("00")
+                Stunde = bArray(3).ToString("00")
+                Minute = bArray(4).ToString("00")
+                Sekunde = bArray(5).ToString("00")
+                AStr = bArray(6).ToString("00")
+                Dim meinZeug(11) As String
+                meinZeug(0) = Stunde
+                meinZeug(1) = "."
+                meinZeug(2) = Tag
+                meinZeug(3) = "."
+                meinZeug(4) = Jahr
+                meinZeug(5) = Monat
+                meinZeug(6) = " "
+                meinZeug(7) = Minute
+                meinZeug(8) = ":"
+                meinZeug(9) = Sekunde
+                meinZeug(10) = ":"
+                meinZeug(11) = AStr
+
+                ATime = String.Concat(meinZeug)
+                pNewData = ATime.ToString()
+
+            Case 3 ' Time
+                ' Substring(0, Length) returns the whole string unchanged.
+                pNewData = pData.Substring(0, pData.Length())
+
+            Case 4 ' Long
+                pNewData = pData.Substring(0, pData.Length())
+
+            Case 5 ' char
+            Case 6 ' String
+            Case 7 ' Parameter
+            Case 8
+            Case Else
+                pNewData = "undefined"
+        End Select
+
+        Return pNewData.ToString()
+
+    End Function
+
+    ''' <summary>
+    ''' Only pDateTime = 0 is decoded. Any other value returns an empty string.
+    ''' </summary>
+    Public Function GetData(ByVal pRecord As String, _
+                            ByVal DSB As STRecordDefinition(), _
+                            ByVal pDateTime As Integer) As String
+
+        Dim nIndex As Integer = -1
+        Dim nIndexType As Integer = 0
+        Dim pIndex As Integer = -1
+        Dim DataIndex As Integer
+        Dim FieldLength As Integer
+        Dim lData As String
+        Dim ReplytypChar As Char
+
+        Dim itemText As String = ""
+        Dim eText As String
+
+        lData = ""
+        Dim Ausgabe As System.Text.StringBuilder = New System.Text.StringBuilder(lData)
+
+
+        DataIndex = 1
+        FieldLength = -1
+        ' An empty pRecord makes Substring throw here.
+        ReplytypChar = pRecord.Substring(0, 1) 'set replytype from received byte
+
+        If pDateTime = 0 Then ' Bool TimeDate 0=Time 1=Date
+
+            Dim [CSByte] As Char
+
+            ' Reply types 0 to 6 pick a record definition. Any other first character leaves nIndex
+            ' at -1.
+            Select Case ReplytypChar ' find index    
+                Case Chr(0) : nIndex = 0 ' 00
+                Case SOH : nIndex = 1 ' 01
+                Case STX : nIndex = 2 ' 02
+                Case ETX : nIndex = 3 ' 03
+                Case EOT : nIndex = 4 ' 04
+                Case ENQ : nIndex = 5 ' 05
+                Case ACK : nIndex = 6 ' 06
+            End Select
+
+            Dim sLength As Integer = pRecord.Length()
+            Dim c(sLength) As Char
+            lData = New String(c)
+
+            ' A record holding only the reply-type character is shown as "undefiniert".
+            If sLength > 1 Then
+                DataIndex = 1
+                ' Fields follow each other from offset 1. For lengths 7 and 4, the fields are
+                ' characters 1-7 and 8-11. A record shorter than the sum of the lengths makes
+                ' Substring throw.
+                For fIndex As Integer = 0 To STR(nIndex).ReFieldCount() - 1
+                    FieldLength = STR(nIndex).ReFields(fIndex).FiLength() ' Length of present datafield
+                    itemText = pRecord.Substring(DataIndex, FieldLength)
+
+                    Ausgabe.Append(ConvertDataField(itemText, STR(nIndex).ReFields(fIndex).FiTyp))
+                    ' Every field, the last one too, ends with a tab, and the record ends with
+                    ' CRLF.
+                    Ausgabe.Append(vbTab) ' vbTab (chr(9)) , chr(32) ==> space
+                    DataIndex = DataIndex + FieldLength
+                Next
+                Ausgabe.Append(vbCrLf)
+            Else
+                Ausgabe.Append("undefiniert")
+            End If
+
+        Else
+
+        End If
+
+        ' NUL padding inside fields is shown as spaces.
+        eText = Ausgabe.ToString().Replace(vbNullChar, " ")
+        Return eText.ToString()
+
+    End Function
+
+End Module
