@@ -9,7 +9,7 @@ Public Class AktiveConnect
         Dim lastErrorCode As Integer
         Dim ipAddress As String
 
-        ipAddress = "192.168.123.142"
+        ipAddress = System.Configuration.ConfigurationManager.AppSettings("ActiveConnectIP")
         retVal = CallingVariations.DFCStartActiveConnection_Declare(ipAddress, 8000, 31, 3000, 10, 10, 0, 0, lastErrorCode)
         ' A return of 0 means failure; lastErrorCode then holds the cause.
         If retVal = 0 Then

@@ -49,14 +49,15 @@ Public Class COMAccess_Asynchron
 
     '------------------------------------------------------------------------------------------------	
     '------------------------------------------------------------------------------------------------
-    Public Shared Function Upload(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Firmware As String, ByVal ComError As Integer) As Integer
-
+    Public Shared Function Upload(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Firmware As String, ByRef ComError As Integer) As Integer
+        Return CallingVariations.DFCUpload_Declare(ComNum, BusNum, Firmware, ComError)
     End Function
 
     '------------------------------------------------------------------------------------------------	
     '------------------------------------------------------------------------------------------------
     Public Shared Function GetVersionFirmware(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Firmware As String, ByVal ComError As Integer) As Integer
         ' Wird in Version 4.9 nicht verändert
+        Return CallingVariations.DFCGetVersionFirmware_Declare(ComNum, BusNum, Firmware, ComError)
     End Function
 
 

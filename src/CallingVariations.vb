@@ -653,13 +653,5 @@ Public Class CallingVariations
 #End Region
 #Region "ListMonBack"
 
-    Public Declare Function _Declare Lib "DFComDll" Alias "" (ByVal ComNum As Integer, ByVal BusNum As Integer) As Integer
-    <DllImportAttribute("DFComDll.dll", EntryPoint:="")> _
-    Public Shared Function _Import(ByVal ComNum As Integer, ByVal BusNum As Integer) As Integer
-    End Function
-    Public Declare Unicode Function _Unicode Lib "DFComDll" Alias "" (ByVal ComNum As Integer, ByVal BusNum As Integer) As Integer
-    Public Declare Ansi Function _ANSI Lib "DFComDll" Alias "" (ByVal ComNum As Integer, ByVal BusNum As Integer) As Integer
-    Public Declare Auto Function _Auto Lib "DFComDll" Alias "" (ByVal ComNum As Integer, ByVal BusNum As Integer) As Integer
-
 #End Region
 End Class

@@ -9,6 +9,13 @@ Partial Public Class DFComDLLSample
     Private OldForm As Form
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Every page fills the MDI area beside the tree.
+        PerformLayout()
+        For Each Ctrl As Control In Controls
+            If TypeOf Ctrl Is MdiClient Then FRM_SIZE = Ctrl.ClientSize
+        Next
+        InitAppPath_LI()
+
         TreeView1.Nodes(0).ExpandAll() ' Directory Structure is expanded 
         DisplayForm(Schnittstelle)     ' Serial Connection is shown at Form Start
 
@@ -101,6 +108,10 @@ Partial Public Class DFComDLLSample
         End If
         If e.Node.Text.ToString.Trim = ("Aktive-Connect").ToString.Trim Then
             DisplayForm(AktiveConnect)
+            Return
+        End If
+        If e.Node.Text.ToString.Trim = ("DLL Link Typ").ToString.Trim Then
+            DisplayForm(LinkDLLVariation)
             Return
         End If
     End Sub

@@ -1,5 +1,13 @@
 Module DatenHandling
 
+    ' Reply types of a record: its first character picks the record description.
+    Public Const SOH As Char = Chr(1)
+    Public Const STX As Char = Chr(2)
+    Public Const ETX As Char = Chr(3)
+    Public Const EOT As Char = Chr(4)
+    Public Const ENQ As Char = Chr(5)
+    Public Const ACK As Char = Chr(6)
+
     ''' <summary>
     ''' Only pTyp 2, 3 and 4 produce text. Types 1 and 5 to 8 return an empty string, and any other
     ''' type returns "undefined".
@@ -122,8 +130,8 @@ Module DatenHandling
                 ' Fields follow each other from offset 1. For lengths 7 and 4, the fields are
                 ' characters 1-7 and 8-11. A record shorter than the sum of the lengths makes
                 ' Substring throw.
-                For fIndex As Integer = 0 To STR(nIndex).ReFieldCount() - 1
-                    FieldLength = STR(nIndex).ReFields(fIndex).FiLength() ' Length of present datafield
+                For fIndex As Integer = 0 To STR(nIndex).ReFieldCount - 1
+                    FieldLength = STR(nIndex).ReFields(fIndex).FiLength ' Length of present datafield
                     itemText = pRecord.Substring(DataIndex, FieldLength)
 
                     Ausgabe.Append(ConvertDataField(itemText, STR(nIndex).ReFields(fIndex).FiTyp))
@@ -145,6 +153,96 @@ Module DatenHandling
         eText = Ausgabe.ToString().Replace(vbNullChar, " ")
         Return eText.ToString()
 
+    End Function
+
+    ''' <summary>
+    ''' The channel and bus number entered on the Schnittstelle page, which every page uses.
+    ''' </summary>
+    Public Function ChannelID() As Integer
+        Return Convert.ToInt32(Schnittstelle.txChannelID.Text)
+    End Function
+
+    Public Function BusNr() As Integer
+        Return Convert.ToInt32(Schnittstelle.txBusNr.Text)
+    End Function
+
+    ''' <summary>
+    ''' The part of the tree a page serves, as m_nThema holds it.
+    ''' </summary>
+    Public Function ThemaText() As String
+        Select Case m_nThema
+            Case 1 : Return "Zeiterfassung"
+            Case 2 : Return "Zutrittskontrolle"
+        End Select
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Writes a driver error into a page's log: its code and the text from DFCGetErrorText.
+    ''' </summary>
+    Public Sub LogDriverError(ByVal Log As RichTextBox, ByVal ComNum As Integer, ByVal nError As Integer)
+        Dim sText As New String(Chr(0), 256)
+        CallingVariations.DFCGetErrorText_Declare(ComNum, nError, 0, sText, sText.Length)
+        Log.AppendText("Fehler " & nError.ToString & ": " & sText.Substring(0, sText.IndexOf(Chr(0))) & vbCrLf)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the list descriptions of the terminal into Lists and Count, with their fields and
+    ''' LiLength their sum. LiName keeps the driver's NUL-padded buffer. False after a driver error,
+    ''' which is logged.
+    ''' </summary>
+    Public Function LoadListDescriptions(ByVal ComNum As Integer, ByVal BusNum As Integer, ByRef Lists() As STListDefinition, _
+                                         ByRef Count As Integer, ByRef FieldCount As Integer, ByVal Log As RichTextBox) As Boolean
+        Dim nError As Integer
+
+        If CallingVariations.DFCLoadListenbeschreibung_Declare(ComNum, BusNum, nError) = 0 Then
+            LogDriverError(Log, ComNum, nError)
+            Return False
+        End If
+
+        Count = CallingVariations.DFCListBCnt_Declare(ComNum)
+        ReDim Lists(Count - 1)
+        For i As Integer = 0 To Count - 1
+            Lists(i).LiID = i
+            Lists(i).LiName = New String(Chr(0), 32)
+            CallingVariations.DFCListBDatensatz_Declare(ComNum, i, Lists(i).LiName, FieldCount, Lists(i).LiType)
+            Lists(i).LiFieldCount = FieldCount
+            ReDim Lists(i).LiFields(MAX_FELD - 1)
+            For f As Integer = 0 To FieldCount - 1
+                Lists(i).LiFields(f).FiName = New String(Chr(0), 32)
+                CallingVariations.DFCListBFeld_Declare(ComNum, i, f, Lists(i).LiFields(f).FiName, Lists(i).LiFields(f).FiTyp, Lists(i).LiFields(f).FiLength)
+                Lists(i).LiLength += Lists(i).LiFields(f).FiLength
+            Next
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The name of a list description, up to the first Chr(0) of its buffer.
+    ''' </summary>
+    Public Function ListName(ByVal List As STListDefinition) As String
+        Return List.LiName.Substring(0, List.LiName.IndexOf(Chr(0)))
+    End Function
+
+    ''' <summary>
+    ''' Builds the entries of a list from a text file: each line one entry of LiLength characters,
+    ''' its tab-separated fields each padded or cut to their FiLength. Fields are padded with
+    ''' spaces, not Chr(0): Mono hands a String to the driver only up to its first Chr(0).
+    ''' </summary>
+    Public Function MakeListBuffer(ByVal FileName As String, ByVal List As STListDefinition, ByRef LineCount As Integer) As String
+        Dim Buffer As New System.Text.StringBuilder
+        Dim Lines() As String = System.IO.File.ReadAllLines(FileName)
+
+        For Each Line As String In Lines
+            Dim Fields() As String = Line.Split(Chr(9))
+            For f As Integer = 0 To List.LiFieldCount - 1
+                Dim sField As String = ""
+                If f < Fields.Length Then sField = Fields(f)
+                Buffer.Append(Left(sField, List.LiFields(f).FiLength).PadRight(List.LiFields(f).FiLength))
+            Next
+        Next
+        LineCount = Lines.Length
+        Return Buffer.ToString
     End Function
 
 End Module

@@ -88,4 +88,34 @@ Module GlobalDefs
     Public STL() As GlobalDefs.STListDefinition
     Public STLZK() As GlobalDefs.STListDefinition
 
+    ''' <summary>
+    ''' Sets the list folders "Listen" and "ZK-Listen" beside the program, created when missing.
+    ''' </summary>
+    Public Sub InitAppPath_LI()
+        m_sListPath = System.IO.Path.Combine(Application.StartupPath, "Listen")
+        m_sZKListPath = System.IO.Path.Combine(Application.StartupPath, "ZK-Listen")
+        System.IO.Directory.CreateDirectory(m_sListPath)
+        System.IO.Directory.CreateDirectory(m_sZKListPath)
+    End Sub
+
 End Module
+
+''' <summary>
+''' Connection types of the Schnittstelle page, as m_nCommType holds them.
+''' </summary>
+Public Enum CallType
+    NetCOM = 1
+    NetTCP = 2
+    Modem = 3
+End Enum
+
+''' <summary>
+''' How the driver is bound, numbered as the LinkDLLVariation page sets m_nLinkDLLType.
+''' </summary>
+Public Enum DLL_LinkType
+    DLL_Decl = 1
+    DLL_Lib = 2
+    DLL_Static = 3
+    DLL_ANSI = 4
+    DLL_CE = 5
+End Enum

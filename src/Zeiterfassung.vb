@@ -1,0 +1,6 @@
+''' <summary>
+''' The page of the Zeiterfassung node.
+''' </summary>
+Public Class Zeiterfassung
+
+End Class

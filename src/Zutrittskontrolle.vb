@@ -1,0 +1,6 @@
+''' <summary>
+''' The page of the Zutrittskontrolle node.
+''' </summary>
+Public Class Zutrittskontrolle
+
+End Class
