@@ -83,7 +83,6 @@ Partial Class FirmwareUpdate
         '
         'FirmwareUpdate
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.MintCream
         Me.ClientSize = New System.Drawing.Size(612, 510)
@@ -101,6 +100,7 @@ Partial Class FirmwareUpdate
         Me.Name = "FirmwareUpdate"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Firmware Update"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -64,7 +64,6 @@ Partial Class ListenLaden
         '
         'ListenLaden
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.MintCream
         Me.ClientSize = New System.Drawing.Size(612, 510)
@@ -80,6 +79,7 @@ Partial Class ListenLaden
         Me.Name = "ListenLaden"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Listen laden"
         Me.ResumeLayout(False)
         Me.PerformLayout()

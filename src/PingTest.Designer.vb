@@ -55,7 +55,6 @@ Partial Class PingTest
         '
         'PingTest
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.MintCream
         Me.ClientSize = New System.Drawing.Size(612, 510)
@@ -70,6 +69,7 @@ Partial Class PingTest
         Me.Name = "PingTest"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Ping-Test"
         Me.ResumeLayout(False)
         Me.PerformLayout()

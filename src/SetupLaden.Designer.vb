@@ -82,7 +82,6 @@ Partial Class SetupLaden
         '
         'SetupLaden
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.MintCream
         Me.ClientSize = New System.Drawing.Size(612, 510)
@@ -100,6 +99,7 @@ Partial Class SetupLaden
         Me.Name = "SetupLaden"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Setup laden"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -36,7 +36,6 @@ Partial Class Zutrittskontrolle
         '
         'Zutrittskontrolle
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.MintCream
         Me.ClientSize = New System.Drawing.Size(612, 510)
@@ -49,6 +48,7 @@ Partial Class Zutrittskontrolle
         Me.Name = "Zutrittskontrolle"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Zutrittskontrolle"
         Me.ResumeLayout(False)
         Me.PerformLayout()
