@@ -302,7 +302,7 @@ int DFCStartActiveConnection(const char *ip, int port, int deviceID, int timeout
     memset(&a, 0, sizeof a);
     a.sin_family = AF_INET;
     a.sin_port = htons(port);
-    if (listen_fd >= 0 || inet_pton(AF_INET, ip, &a.sin_addr) != 1) { *err = ERROR_OPEN; return 0; }
+    if (listen_fd >= 0 || !ip || inet_pton(AF_INET, ip, &a.sin_addr) != 1) { *err = ERROR_OPEN; return 0; }
     listen_fd = socket(AF_INET, SOCK_STREAM, 0);
     setsockopt(listen_fd, SOL_SOCKET, SO_REUSEADDR, &one, sizeof one);
     if (bind(listen_fd, (struct sockaddr *)&a, sizeof a) != 0 || listen(listen_fd, 16) != 0) {

@@ -138,13 +138,4 @@ Friend Module UserSteps
         If Pages.Schnittstelle.Open_Close.Text = "Close" Then Pages.Schnittstelle.Open_Close.PerformClick()
     End Sub
 
-    ''' <summary>
-    ''' Points a setting of the program's appSettings at a value for this test run.
-    ''' </summary>
-    Friend Sub SetSetting(ByVal Key As String, ByVal Value As String)
-        Dim Settings As System.Collections.Specialized.NameValueCollection = System.Configuration.ConfigurationManager.AppSettings
-        GetType(System.Collections.Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Settings, False, Nothing)
-        Settings(Key) = Value
-    End Sub
-
 End Module
