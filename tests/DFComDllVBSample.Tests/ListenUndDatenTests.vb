@@ -8,6 +8,7 @@ Public Class ListenUndDatenTests
         F = Fixture
         File.WriteAllText(Path.Combine(F.Terminal, "Setup.txt"),
             "Datensatz;Buchung;Zeit:2:7;Ausweis:4:8;Terminal:3:3" & vbLf &
+            "Datensatz;Tuer;Zeit:2:7;Tuer:4:2" & vbLf &
             "Liste;Personal;1;Ausweis:4:8;Name:6:20" & vbLf &
             "Liste;Ausweise;1;Ausweis:4:8;Status:4:1" & vbLf &
             "Liste;Zutritt;2;Ausweis:4:8;Raum:4:4" & vbLf)
@@ -19,7 +20,7 @@ Public Class ListenUndDatenTests
     <Fact>
     Public Sub DatenLesen_ShowsEveryPendingRecordAndLeavesNone()
         File.WriteAllText(Path.Combine(F.Terminal, "Records.txt"),
-            "0;2026-12-15 10:30:00;4711;T01" & vbLf & "0;2026-01-02 07:05:09;815;T02" & vbLf & "0;2026-12-24 18:00:00;1234;T01" & vbLf)
+            "0;2026-12-15 10:30:00;4711;T01" & vbLf & "1;2026-01-02 07:05:09;7" & vbLf & "0;2026-12-24 18:00:00;1234;T02" & vbLf)
         Dim Log As String = Nothing
         F.Run(Sub()
                   OpenChannel()
@@ -30,15 +31,16 @@ Public Class ListenUndDatenTests
                   Log = Pages.DatenLesen.rtbLog.Text
               End Sub)
         Assert.Contains("15.12.2026 10:30:00" & vbTab & "4711    " & vbTab & "T01" & vbTab, Log)
-        Assert.Contains("02.01.2026 07:05:09" & vbTab & "815     " & vbTab & "T02" & vbTab, Log)
-        Assert.Contains("24.12.2026 18:00:00" & vbTab & "1234    " & vbTab & "T01" & vbTab, Log)
-        Assert.EndsWith("3 Datensätze gelesen." & vbCrLf & "Datensatz 0: Buchung, 3 Felder, 18 Byte" & vbCrLf & "Keine Datensätze vorhanden." & vbCrLf, Log)
+        Assert.Contains(vbCrLf & "02.01.2026 07:05:09" & vbTab & "7 " & vbTab & vbCrLf, Log)
+        Assert.Contains("24.12.2026 18:00:00" & vbTab & "1234    " & vbTab & "T02" & vbTab, Log)
+        Assert.EndsWith("3 Datensätze gelesen." & vbCrLf & "Datensatz 0: Buchung, 3 Felder, 18 Byte" & vbCrLf &
+                        "Datensatz 1: Tuer, 2 Felder, 9 Byte" & vbCrLf & "Keine Datensätze vorhanden." & vbCrLf, Log)
         Assert.Equal("", F.TerminalFile("Records.txt"))
     End Sub
 
     <Fact>
     Public Sub ListenLaden_SendsTheCheckedListsOnly()
-        File.WriteAllText(Path.Combine(m_sListPath, "Personal.txt"), "4711" & vbTab & "Meier" & vbLf & "815" & vbTab & "Schulze-Oberhausen-Nord" & vbLf)
+        File.WriteAllText(Path.Combine(m_sListPath, "Personal.txt"), "815" & vbTab & "Schulze-Oberhausen-Nord" & vbLf & "4711" & vbTab & "Meier" & vbLf)
         File.WriteAllText(Path.Combine(m_sListPath, "Ausweise.txt"), "4711" & vbTab & "1" & vbLf)
         File.WriteAllText(Path.Combine(m_sListPath, "Andere.txt"), "1" & vbLf)
         Dim Rows As String() = Nothing
@@ -58,7 +60,7 @@ Public Class ListenUndDatenTests
                   Assert.Contains("Liste Personal: 2 Einträge" & vbCrLf & "Listen erfolgreich geladen.", Pages.ListenLaden.rtbLog.Text)
               End Sub)
         Assert.Equal({"Ausweise.txt=True", "Personal.txt=True"}, Rows)
-        Assert.Equal("4711    Meier               815     Schulze-Oberhausen-N", F.TerminalFile("Personal.lst"))
+        Assert.Equal("815     Schulze-Oberhausen-N4711    Meier               ", F.TerminalFile("Personal.lst"))
         Assert.Equal({Path.Combine(F.Terminal, "Personal.lst")}, Directory.GetFiles(F.Terminal, "*.lst"))
     End Sub
 

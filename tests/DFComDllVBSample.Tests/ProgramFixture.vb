@@ -126,7 +126,7 @@ Friend Module UserSteps
     ''' Opens a TCP/IP channel on the Schnittstelle page, as a user does.
     ''' </summary>
     Friend Sub OpenChannel()
-        ClickNode("Schnittstelle")
+        CloseChannel()
         Pages.Schnittstelle.rbTCP.Checked = True
         Pages.Schnittstelle.TargetIP.Text = "127.0.0.1"
         Pages.Schnittstelle.Open_Close.PerformClick()
