@@ -26,8 +26,6 @@ Public Class AktiveConnectTests
                   Page.Button4.PerformClick()
                   Assert.StartsWith("IP: 127.0.0.1, Port: " & CType(Terminals(1).Client.LocalEndPoint, Net.IPEndPoint).Port.ToString & Chr(0), Page._rtbInfoChannel.Text)
                   Assert.Equal({"DFCStopActiveConnection erfolgreich, Code: 0"}, WithModal(AddressOf Page.Button2.PerformClick))
-                  Page._cbActiveChannel.Items.RemoveAt(2)
-                  Page._cbActiveChannel.Items.RemoveAt(1)
               End Sub)
         Terminals.ForEach(Sub(t) t.Close())
     End Sub

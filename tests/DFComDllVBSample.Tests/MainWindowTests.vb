@@ -15,8 +15,8 @@ Public Class MainWindowTests
                   Dim Area As MdiClient = Main.Controls.OfType(Of MdiClient)().Single()
                   Assert.Equal(Area.ClientSize, FRM_SIZE)
                   Assert.True(Area.Left >= Main.TreeView1.Right)
-                  Assert.True(Pages.Schnittstelle.Visible)
-                  Assert.Equal(FRM_SIZE, Pages.Schnittstelle.Size)
+                  Assert.Same(Pages.Schnittstelle, F.StartPage)
+                  Assert.Equal(FRM_SIZE, F.StartPage.Size)
               End Sub)
     End Sub
 

@@ -12,6 +12,10 @@ Public Class ProgramFixture
 
     Public ReadOnly Terminal As String = Path.Combine(Path.GetTempPath(), "DFComTerminal-" & Guid.NewGuid().ToString("N"))
     Private Main As Form
+    ''' <summary>
+    ''' The page the main window showed when it started.
+    ''' </summary>
+    Public StartPage As Form
 
     Public Sub New()
         Directory.CreateDirectory(Terminal)
@@ -21,7 +25,9 @@ Public Class ProgramFixture
             Sub()
                 ' The first idle moment comes once the main window has loaded and shows.
                 AddHandler Application.Idle, Sub()
+                                                 If Main IsNot Nothing Then Return
                                                  Main = DFComDll_VB_Sample.My.MyProject.Forms.DFComDLLSample
+                                                 StartPage = Main.ActiveMdiChild
                                                  Started.Set()
                                              End Sub
                 DFComDll_VB_Sample.My.MyProject.Application.Run(New String() {})
