@@ -183,7 +183,7 @@ Module DatenHandling
     Public Sub LogDriverError(ByVal Log As RichTextBox, ByVal ComNum As Integer, ByVal nError As Integer)
         Dim sText As New String(Chr(0), 256)
         CallingVariations.DFCGetErrorText_Declare(ComNum, nError, 0, sText, sText.Length)
-        Log.AppendText("Fehler " & nError.ToString & ": " & sText.Substring(0, sText.IndexOf(Chr(0))) & vbCrLf)
+        Log.AppendText("Fehler " & nError.ToString & ": " & DriverText(sText) & vbCrLf)
     End Sub
 
     ''' <summary>
@@ -218,10 +218,17 @@ Module DatenHandling
     End Function
 
     ''' <summary>
-    ''' The name of a list description, up to the first Chr(0) of its buffer.
+    ''' A text the driver wrote into a NUL-filled buffer: the buffer up to its first Chr(0).
+    ''' </summary>
+    Public Function DriverText(ByVal Buffer As String) As String
+        Return Buffer.Substring(0, Buffer.IndexOf(Chr(0)))
+    End Function
+
+    ''' <summary>
+    ''' The name of a list description; LiName keeps the driver's buffer.
     ''' </summary>
     Public Function ListName(ByVal List As STListDefinition) As String
-        Return List.LiName.Substring(0, List.LiName.IndexOf(Chr(0)))
+        Return DriverText(List.LiName)
     End Function
 
     ''' <summary>

@@ -24,7 +24,7 @@ Public Class DatenLesen
             Dim sName As New String(Chr(0), 32)
             CallingVariations.DFCDatBDatensatz_Declare(nChannel, i, sName, DsbFieldCount)
             STR(i).ReID = i
-            STR(i).ReName = sName.Substring(0, sName.IndexOf(Chr(0)))
+            STR(i).ReName = DriverText(sName)
             STR(i).ReFieldCount = DsbFieldCount
             ReDim STR(i).ReFields(MAX_FELD - 1)
             For f As Integer = 0 To DsbFieldCount - 1

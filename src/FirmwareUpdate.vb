@@ -10,7 +10,7 @@ Public Class FirmwareUpdate
         If CallingVariations.DFCGetVersionFirmware_Declare(ChannelID(), BusNr(), sVersion, nError) = 0 Then
             LogDriverError(rtbLog, ChannelID(), nError)
         Else
-            rtbLog.AppendText("Firmware-Version: " & sVersion.Substring(0, sVersion.IndexOf(Chr(0))) & vbCrLf)
+            rtbLog.AppendText("Firmware-Version: " & DriverText(sVersion) & vbCrLf)
         End If
     End Sub
 
