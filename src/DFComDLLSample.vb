@@ -18,8 +18,6 @@ Partial Public Class DFComDLLSample
 
         TreeView1.Nodes(0).ExpandAll() ' Directory Structure is expanded 
         DisplayForm(Schnittstelle)     ' Serial Connection is shown at Form Start
-
-        OldForm = Nothing
     End Sub
 
     ''' <summary>

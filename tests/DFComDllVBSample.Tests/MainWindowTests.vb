@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 <Collection("Program")>
 Public Class MainWindowTests
     Private ReadOnly F As ProgramFixture
@@ -29,11 +31,18 @@ Public Class MainWindowTests
             {"Zutrittskontrolle", GetType(Zutrittskontrolle)}, {"Zutrittskontrolle\ZK-Listen laden", GetType(ZKListenLaden)},
             {"Ping-Test", GetType(PingTest)}, {"Aktive-Connect", GetType(AktiveConnect)}, {"DLL Link Typ", GetType(LinkDLLVariation)}}
         F.Run(Sub()
-                  For Each Entry In Expected
+                  ' The main window's load runs again (the test's list folders kept), so the clicks
+                  ' start from the state the start leaves; every page twice, the second time after others.
+                  Dim Listen As String = m_sListPath, ZKListen As String = m_sZKListPath
+                  GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                      .Invoke(Pages.DFComDLLSample, New Object() {EventArgs.Empty})
+                  m_sListPath = Listen
+                  m_sZKListPath = ZKListen
+                  For Each Entry In Expected.Reverse().Concat(Expected)
                       ClickNode(Entry.Key)
                       Dim Page As Form = Pages.DFComDLLSample.ActiveMdiChild
                       Assert.IsType(Entry.Value, Page)
-                      Assert.True(Page.Visible, Entry.Key)
+                      Assert.Equal({Page}, Pages.DFComDLLSample.MdiChildren.Where(Function(p) p.Visible))
                       Assert.Equal(New Point(0, 0), Page.Location)
                       Assert.Equal(FRM_SIZE, Page.Size)
                   Next
