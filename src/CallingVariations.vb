@@ -163,7 +163,7 @@ Public Class CallingVariations
     Public Declare Auto Function DFCComOpenSocket_Auto Lib "DFComDll" Alias "_DFCComOpenSocket@16" (ByVal ComNum As Integer, ByVal RemoteIP As String, ByVal PortNum As Integer, ByVal TimeOut As Integer) As Integer
 
     Public Declare Function DFCComOpenIV_Declare Lib "DFComDll" Alias "_DFCComOpenIV@24" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal ComType As Integer, ByVal szComString As String, ByVal ComValue As Integer, ByVal ComTimeOut As Integer) As Integer
-    <DllImportAttribute("DFComDll.dll", EntryPoint:="_DFCComOpenIV")> _
+    <DllImportAttribute("DFComDll.dll", EntryPoint:="_DFCComOpenIV@24")> _
     Public Shared Function DFCComOpenIV_Import(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal ComType As Integer, ByVal szComString As String, ByVal ComValue As Integer, ByVal ComTimeOut As Integer) As Integer
     End Function
     Public Declare Unicode Function DFCComOpenIV_Unicode Lib "DFComDll" Alias "_DFCComOpenIV@24" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal ComType As Integer, ByVal szComString As String, ByVal ComValue As Integer, ByVal ComTimeOut As Integer) As Integer
@@ -228,7 +228,7 @@ Public Class CallingVariations
 
     Public Declare Function DFCComSendInfotext_Declare Lib "DFComDll" Alias "_DFCComSendInfotext@16" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Message As String, ByVal MsgLength As Integer) As Integer
     <DllImportAttribute("DFComDll.dll", EntryPoint:="DFCComSendInfotext")> _
-    Public Shared Function DFCComSendInfotext_Import(ByVal ComNum As Integer, ByVal Message As String, ByVal MsgLength As Integer) As Integer
+    Public Shared Function DFCComSendInfotext_Import(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Message As String, ByVal MsgLength As Integer) As Integer
     End Function
     Public Declare Unicode Function DFCComSendInfotext_Unicode Lib "DFComDll" Alias "_DFCComSendInfotext@16" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Message As String, ByVal MsgLength As Integer) As Integer
     Public Declare Ansi Function DFCComSendInfotext_ANSI Lib "DFComDll" Alias "_DFCComSendInfotext@16" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal Message As String, ByVal MsgLength As Integer) As Integer
@@ -313,13 +313,13 @@ Public Class CallingVariations
     Public Declare Ansi Function DFCSetGlobVar_ANSI Lib "DFComDll" Alias "_DFCSetGlobVar@24" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
     Public Declare Auto Function DFCSetGlobVar_Auto Lib "DFComDll" Alias "_DFCSetGlobVar@24" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
 
-    Public Declare Function DFCGetGlobVar_Declare Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
+    Public Declare Function DFCGetGlobVar_Declare Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByVal GVLength As Integer, ByRef nError As Integer) As Integer
     <DllImportAttribute("DFComDll.dll", EntryPoint:="_DFCGetGlobVar@28")> _
-    Public Shared Function DFCGetGlobVar_Import(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
+    Public Shared Function DFCGetGlobVar_Import(ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByVal GVLength As Integer, ByRef nError As Integer) As Integer
     End Function
-    Public Declare Unicode Function DFCGetGlobVar_Unicode Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
-    Public Declare Ansi Function DFCGetGlobVar_ANSI Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
-    Public Declare Auto Function DFCGetGlobVar_Auto Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByRef nError As Integer) As Integer
+    Public Declare Unicode Function DFCGetGlobVar_Unicode Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByVal GVLength As Integer, ByRef nError As Integer) As Integer
+    Public Declare Ansi Function DFCGetGlobVar_ANSI Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByVal GVLength As Integer, ByRef nError As Integer) As Integer
+    Public Declare Auto Function DFCGetGlobVar_Auto Lib "DFComDll" Alias "_DFCGetGlobVar@28" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal GVName As String, ByVal GVTyp As Integer, ByVal GVValue As String, ByVal GVLength As Integer, ByRef nError As Integer) As Integer
 
     Public Declare Function DFCCloseRelay_Declare Lib "DFComDll" Alias "_DFCCloseRelay@20" (ByVal ComNum As Integer, ByVal BusNum As Integer, ByVal RelNum As Integer, ByVal RelTime As Integer, ByRef nError As Integer) As Integer
     <DllImportAttribute("DFComDll.dll", EntryPoint:="_DFCCloseRelay@20")> _

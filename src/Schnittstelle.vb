@@ -98,6 +98,7 @@ Public Class Schnittstelle
 
         For Each Item In objItems
             objItem = Item
+            bErrorFound = False
 
             If Join(objItem.IPAddress) <> "0.0.0.0" Then
                 ' Doppelt eingefügte IPs rauslöschen
@@ -204,7 +205,7 @@ BMFError:
         If (Me.Connection.Text = "Wählen") Then
             ' Modem wählen, Telefonnummer ist im Textfeld vorhanden
 
-            m_nChannelID = 1
+            m_nChannelID = Convert.ToInt32(Me.txChannelID.Text.ToString)
 
             'Pruefen, ob Pin-Code vom SIM Modul abgefragt wird und eingegeben werden muss
             If (Me.txModemPin.Text.Length > 0) Then
@@ -253,7 +254,7 @@ BMFError:
                                 Me.Connection.Text = "Trennen"
                                 Exit Sub
 
-                            ElseIf InStr(m_Modem_str, "BUSSY") Then
+                            ElseIf InStr(m_Modem_str, "BUSY") Then
                                 Me.RichDataBox.AppendText("Gegenstelle besetzt.")
                                 Me.RichDataBox.AppendText(vbCrLf)
                                 Me.RichDataBox.ScrollToCaret()
@@ -297,6 +298,7 @@ BMFError:
             lChannelError = 0
 
             lDelay = 2
+            lReadLength = 12
 
             If (CallingVariations.DFCWrite_Declare(m_nChannelID, strCommand, lCommLength, lWrittenBytes, lChannelError) = 0) Then
                 Me.RichDataBox.AppendText("Modem in den Commandmode setzten mit 1s Pause +++ 1s Pause.")
@@ -498,7 +500,7 @@ BMFError:
                             'Declare Functions testen
                             If m_nConnectState = 0 Then
 
-                                If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txChannelID.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                                If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
                                     'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
@@ -549,7 +551,7 @@ BMFError:
                             'ANSI Funktionen testen
                             If m_nConnectState = 0 Then
 
-                                If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txChannelID.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                                If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
                                     'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
@@ -601,7 +603,7 @@ BMFError:
                         m_Result = 0
 
                         If m_nConnectState = 0 Then
-                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txChannelID.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
@@ -624,7 +626,7 @@ BMFError:
                                 ' set.
                                 If m_Result = 1 And bModemReset Then
                                     'Und noch mal als Reserve, bei manchen Modems notwendig
-                                    Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text.ToString), "at&f#at&f#at&f", m_Result)
+                                    Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text.ToString), "at&f;at&f;at&f", m_Result)
                                 End If
 
                                 If m_Result = 0 Then
@@ -668,7 +670,7 @@ BMFError:
                         'ANSI Funktionen testen
                         If m_nConnectState = 0 Then
 
-                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txChannelID.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
 
                                 If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
@@ -987,7 +989,7 @@ BMFError:
                         'Write im Log
                         Write_Message(m_Modem_str.ToString.Substring(0, m_Read))
                         ' zur Sicherheit unbrauchbaren Puffer weiter Löschen
-                        m_Modem_str.CopyTo(0, m_Modem_str, 0, m_Modem_str.Length)
+                        m_Modem_str = New String(Chr(0), m_Modem_str.Length)
                         m_Delay = 0
                     End If
                 End While

@@ -51,6 +51,8 @@ Public Class SchnittstelleTests
                   Page.rbModem.Checked = True
                   Page.cbModemTyp.SelectedIndex = 3
                   Page.cbComPort.Text = "COM2"
+                  ' A channel other than 1: dialling and hanging up go to the channel that was opened
+                  Page.txChannelID.Text = "2"
                   Page.Open_Close.PerformClick()
                   Assert.Equal("Close", Page.Open_Close.Text)
                   ' GSM: at&f is echoed, then ate0 (echoed, the last echo), then three replies
@@ -63,13 +65,14 @@ Public Class SchnittstelleTests
                   Page.txRufnummer.Text = ""
                   Assert.Equal({"Sie müssen eine Rufnummer eingeben!"}, WithModal(AddressOf Page.Connection.PerformClick))
                   Page.txRufnummer.Text = "0123456"
-                  Page.Connection.PerformClick()
+                  Assert.Empty(WithModal(AddressOf Page.Connection.PerformClick))
                   Assert.Contains("Verbindung erfolgreich hergestellt.", Page.RichDataBox.Text)
                   Assert.Equal("Trennen", Page.Connection.Text)
                   Page.Connection.PerformClick()
                   Assert.Equal("Wählen", Page.Connection.Text)
                   Page.Open_Close.PerformClick()
                   Assert.Equal("Open", Page.Open_Close.Text)
+                  Page.txChannelID.Text = "1"
               End Sub)
     End Sub
 End Class
