@@ -13,8 +13,7 @@ Module DatenHandling
     ''' type returns "undefined".
     ''' </summary>
     Public Function ConvertDataField(ByVal pData As String, ByVal pTyp As Integer) As String
-        Dim AStr As String
-        Dim ATime As String
+        Dim Jahrhundert As String
         Dim Tag As String
         Dim Monat As String
         Dim Jahr As String
@@ -34,29 +33,28 @@ Module DatenHandling
                 Dim bArray() As Byte = System.Text.Encoding.ASCII.GetBytes(pData)
 
                 ' "00" pads to two digits: 5 gives "05". Values of 100 or more give three digits.
-                Jahr = bArray(0).ToString("00")
-                Monat = bArray(1).ToString("00")
-                Tag = bArray(2).ToString("00")
-                Stunde = bArray(3).ToString("00")
-                Minute = bArray(4).ToString("00")
-                Sekunde = bArray(5).ToString("00")
-                AStr = bArray(6).ToString("00")
-                Dim meinZeug(11) As String
-                meinZeug(0) = Stunde
-                meinZeug(1) = "."
-                meinZeug(2) = Tag
-                meinZeug(3) = "."
-                meinZeug(4) = Jahr
-                meinZeug(5) = Monat
-                meinZeug(6) = " "
-                meinZeug(7) = Minute
-                meinZeug(8) = ":"
-                meinZeug(9) = Sekunde
-                meinZeug(10) = ":"
-                meinZeug(11) = AStr
+                Jahrhundert = bArray(0).ToString("00")
+                Jahr = bArray(1).ToString("00")
+                Monat = bArray(2).ToString("00")
+                Tag = bArray(3).ToString("00")
+                Stunde = bArray(4).ToString("00")
+                Minute = bArray(5).ToString("00")
+                Sekunde = bArray(6).ToString("00")
+                Dim DatumTeile(11) As String
+                DatumTeile(0) = Tag
+                DatumTeile(1) = "."
+                DatumTeile(2) = Monat
+                DatumTeile(3) = "."
+                DatumTeile(4) = Jahrhundert
+                DatumTeile(5) = Jahr
+                DatumTeile(6) = " "
+                DatumTeile(7) = Stunde
+                DatumTeile(8) = ":"
+                DatumTeile(9) = Minute
+                DatumTeile(10) = ":"
+                DatumTeile(11) = Sekunde
 
-                ATime = String.Concat(meinZeug)
-                pNewData = ATime.ToString()
+                pNewData = String.Concat(DatumTeile)
 
             Case 3 ' Time
                 ' Substring(0, Length) returns the whole string unchanged.
