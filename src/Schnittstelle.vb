@@ -32,11 +32,11 @@ Public Class Schnittstelle
             CheckedChanged_rbCOM(sender, e)
 
             'COM Interface als Default setzen
-            m_nCommType = 1
+            m_nCommType = CallType.NetCOM
             ' Index 0 is the lowest port that opened in GetCOMPortInfo, not necessarily COM1.
             cbComPort.SelectedIndex = 0 'Com1 als Default setzen
         Else
-            m_nCommType = 2
+            m_nCommType = CallType.NetTCP
             ' The count check keeps SelectedIndex = 1 from throwing when fewer than two ports are
             ' listed.
             If cbComPort.Items.Count > 1 Then
@@ -393,7 +393,7 @@ BMFError:
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
+                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
                                     DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
@@ -450,7 +450,7 @@ BMFError:
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                If CallingVariations.DFCCheckDevice_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
+                                If CallingVariations.DFCCheckDevice_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
                                     DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
@@ -505,7 +505,7 @@ BMFError:
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
+                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
                                         DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Port = " & Me.TCPPort.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
                                         m_nConnectState = 1
                                         Me.Open_Close.Text = "Close"
@@ -556,7 +556,7 @@ BMFError:
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
+                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
                                         DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Port = " & Me.TCPPort.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
                                         m_nConnectState = 1
                                         Me.Open_Close.Text = "Close"
@@ -673,7 +673,7 @@ BMFError:
                             If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
 
-                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), 254, m_Channel_error, 3) = 1 Then
+                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
                                     DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
@@ -1033,7 +1033,7 @@ BMFError:
         If Me.Open_Close.Text = "Open" Then
             RichDataBox.Text = "" 'Init Logging
             Connect_by_Type(m_nCommType)
-        ElseIf (m_nCommType = 3) Then
+        ElseIf (m_nCommType = CallType.Modem) Then
             RichDataBox.Text = "" 'Init Logging
             Connect_by_Type(m_nCommType)
         Else
