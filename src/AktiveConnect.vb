@@ -79,7 +79,7 @@ Public Class AktiveConnect
 
         retVal = CallingVariations.DFCGetInfoActiveChannel_Declare(reqestChannel, descrStr, descrLen)
         If retVal <> 0 Then
-            _rtbInfoChannel.AppendText(descrStr.ToString)
+            _rtbInfoChannel.AppendText(descrStr)
         Else
             MessageBox.Show("Fehler bei der Ausführung von GetInfoActiveChannel")
         End If

@@ -26,32 +26,32 @@ Partial Public Class DFComDLLSample
     ''' </summary>
     Private Sub TreeView1_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
 
-        If e.Node.Text.ToString.Trim = ("Schnittstelle").ToString.Trim Then
+        If e.Node.Text.Trim = "Schnittstelle" Then
             DisplayForm(Schnittstelle)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Firmware Update").ToString.Trim Then
+        If e.Node.Text.Trim = "Firmware Update" Then
             DisplayForm(FirmwareUpdate)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Zeiterfassung").ToString.Trim Then
+        If e.Node.Text.Trim = "Zeiterfassung" Then
             DisplayForm(Zeiterfassung)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Zutrittskontrolle").ToString.Trim Then
+        If e.Node.Text.Trim = "Zutrittskontrolle" Then
             DisplayForm(Zutrittskontrolle)
             Return
         End If
 
-        If e.Node.Text.ToString.Trim = ("Setup laden").ToString.Trim Then
+        If e.Node.Text.Trim = "Setup laden" Then
 
             ' InStr gives the match position, or 0 if there is none, so any match counts as True.
             ' Zeiterfassung is tested first, so a path holding both names gives 1. A path holding
             ' neither keeps the last m_nThema.
-            If InStr(e.Node.FullPath.ToString(), "Zeiterfassung", CompareMethod.Binary) Then
+            If InStr(e.Node.FullPath, "Zeiterfassung", CompareMethod.Binary) Then
                 m_nThema = 1
             Else
-                If InStr(e.Node.FullPath.ToString(), "Zutrittskontrolle", CompareMethod.Binary) Then
+                If InStr(e.Node.FullPath, "Zutrittskontrolle", CompareMethod.Binary) Then
                     m_nThema = 2
                 End If
             End If
@@ -59,12 +59,12 @@ Partial Public Class DFComDLLSample
             DisplayForm(SetupLaden)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Listen laden").ToString.Trim Then
+        If e.Node.Text.Trim = "Listen laden" Then
 
-            If InStr(e.Node.FullPath.ToString(), "Zeiterfassung", CompareMethod.Binary) Then
+            If InStr(e.Node.FullPath, "Zeiterfassung", CompareMethod.Binary) Then
                 m_nThema = 1
             Else
-                If InStr(e.Node.FullPath.ToString(), "Zutrittskontrolle", CompareMethod.Binary) Then
+                If InStr(e.Node.FullPath, "Zutrittskontrolle", CompareMethod.Binary) Then
                     m_nThema = 2
                 End If
             End If
@@ -74,12 +74,12 @@ Partial Public Class DFComDLLSample
             Return
 
         End If
-        If e.Node.Text.ToString.Trim = ("ZK-Listen laden").ToString.Trim Then
+        If e.Node.Text.Trim = "ZK-Listen laden" Then
 
-            If InStr(e.Node.FullPath.ToString(), "Zeiterfassung", CompareMethod.Binary) Then
+            If InStr(e.Node.FullPath, "Zeiterfassung", CompareMethod.Binary) Then
                 m_nThema = 1
             Else
-                If InStr(e.Node.FullPath.ToString(), "Zutrittskontrolle", CompareMethod.Binary) Then
+                If InStr(e.Node.FullPath, "Zutrittskontrolle", CompareMethod.Binary) Then
                     m_nThema = 2
                 End If
             End If
@@ -89,26 +89,26 @@ Partial Public Class DFComDLLSample
             Return
 
         End If
-        If e.Node.Text.ToString.Trim = ("Daten lesen").ToString.Trim Then
-            If InStr(e.Node.FullPath.ToString(), "Zeiterfassung", CompareMethod.Binary) Then
+        If e.Node.Text.Trim = "Daten lesen" Then
+            If InStr(e.Node.FullPath, "Zeiterfassung", CompareMethod.Binary) Then
                 m_nThema = 1
             Else
-                If InStr(e.Node.FullPath.ToString(), "Zutrittskontrolle", CompareMethod.Binary) Then
+                If InStr(e.Node.FullPath, "Zutrittskontrolle", CompareMethod.Binary) Then
                     m_nThema = 2
                 End If
             End If
             DisplayForm(DatenLesen)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Ping-Test").ToString.Trim Then
+        If e.Node.Text.Trim = "Ping-Test" Then
             DisplayForm(PingTest)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("Aktive-Connect").ToString.Trim Then
+        If e.Node.Text.Trim = "Aktive-Connect" Then
             DisplayForm(AktiveConnect)
             Return
         End If
-        If e.Node.Text.ToString.Trim = ("DLL Link Typ").ToString.Trim Then
+        If e.Node.Text.Trim = "DLL Link Typ" Then
             DisplayForm(LinkDLLVariation)
             Return
         End If

@@ -71,7 +71,7 @@ Module DatenHandling
                 pNewData = "undefined"
         End Select
 
-        Return pNewData.ToString()
+        Return pNewData
 
     End Function
 
@@ -83,8 +83,6 @@ Module DatenHandling
                             ByVal pDateTime As Integer) As String
 
         Dim nIndex As Integer = -1
-        Dim nIndexType As Integer = 0
-        Dim pIndex As Integer = -1
         Dim DataIndex As Integer
         Dim FieldLength As Integer
         Dim lData As String
@@ -104,8 +102,6 @@ Module DatenHandling
 
         If pDateTime = 0 Then ' Bool TimeDate 0=Time 1=Date
 
-            Dim [CSByte] As Char
-
             ' Reply types 0 to 6 pick a record definition. Any other first character leaves nIndex
             ' at -1.
             Select Case ReplytypChar ' find index    
@@ -119,8 +115,6 @@ Module DatenHandling
             End Select
 
             Dim sLength As Integer = pRecord.Length()
-            Dim c(sLength) As Char
-            lData = New String(c)
 
             ' A record holding only the reply-type character is shown as "undefiniert".
             If sLength > 1 Then
@@ -149,7 +143,7 @@ Module DatenHandling
 
         ' NUL padding inside fields is shown as spaces.
         eText = Ausgabe.ToString().Replace(vbNullChar, " ")
-        Return eText.ToString()
+        Return eText
 
     End Function
 

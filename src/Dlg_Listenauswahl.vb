@@ -38,12 +38,6 @@ Partial Public Class Dlg_Listenauswahl
         ctListView.FullRowSelect = True
         ctListView.CheckBoxes = True
 
-        Dim colHead As New ColumnHeader
-        colHead.Text = "Setup File"
-
-        colHead = New ColumnHeader
-        colHead.Text = "File Size (Byte)"
-
         ' Clear removes columns as well as items, so both columns are added again on every load.
         ctListView.Clear()
 
@@ -83,11 +77,11 @@ Partial Public Class Dlg_Listenauswahl
                     ' The name is cut by 4 characters, so "Personal.txt" gives "Personal". It is
                     ' compared case-sensitively with LiName up to its first Chr(0). A LiName
                     ' without Chr(0) makes IndexOf return -1 and Substring throw.
-                    If String.Compare(lInfo.Name.ToString.Substring(0, lInfo.Name.Length() - 4), _
-                       STL(k).LiName.ToString.Substring(0, STL(k).LiName.ToString.IndexOf(Chr(0))) _
+                    If String.Compare(lInfo.Name.Substring(0, lInfo.Name.Length() - 4), _
+                       STL(k).LiName.Substring(0, STL(k).LiName.IndexOf(Chr(0))) _
                     ) = 0 Then
                         ' The full path is stored on each matching definition.
-                        STL(k).LiPath = lInfo.FullName.ToString
+                        STL(k).LiPath = lInfo.FullName
 
                         ' One row is added per matching definition, so a name used by two
                         ' definitions shows the file twice.

@@ -60,7 +60,7 @@ Public Class Schnittstelle
                 ' again.
                 cbLocalIP.SelectedIndex = 0
                 cbSubnet.SelectedIndex = 0
-                TargetIP.Text = cbLocalIP.Text.ToString.Substring(0, cbLocalIP.Text.LastIndexOf(".") + 1) & "1"
+                TargetIP.Text = cbLocalIP.Text.Substring(0, cbLocalIP.Text.LastIndexOf(".") + 1) & "1"
             End If
         Else
             ' Without WMI only placeholder items are inserted and nothing is selected, so TargetIP
@@ -165,9 +165,9 @@ BMFError:
         ' CR and LF become spaces so each modem reply stays on one log line, and TrimStart drops
         ' the spaces left by a leading CR LF. For example, CR LF "OK" CR LF is logged as "OK"
         ' followed by two spaces.
-        message = message.ToString.Replace(Chr(13), " ")
-        message = message.ToString.Replace(Chr(10), " ")
-        RichDataBox.AppendText(message.ToString.TrimStart())
+        message = message.Replace(Chr(13), " ")
+        message = message.Replace(Chr(10), " ")
+        RichDataBox.AppendText(message.TrimStart())
         RichDataBox.AppendText(vbCrLf)
     End Sub
     Private Sub Click_Connection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Connection.Click
@@ -182,15 +182,11 @@ BMFError:
         Dim lDelay As Integer
         Dim lRead As Integer
         Dim iMsgBoxTyp As MsgBoxStyle
-        Dim n_true As Boolean = True
         ' The buffers are pre-filled with NUL characters, and their length is passed as the size
         ' the DLL may fill: 256 for error text, 26 for modem replies.
         Dim m_Rec_buffer As New String(Chr(0), 256)
 
         Dim m_Modem_str As New String(Chr(0), 26)
-
-        Dim a(0) As Char
-        a(0) = Convert.ToChar(";")
 
         lChannelError = 0
         title = ""
@@ -205,7 +201,7 @@ BMFError:
         If (Me.Connection.Text = "Wählen") Then
             ' Modem wählen, Telefonnummer ist im Textfeld vorhanden
 
-            m_nChannelID = Convert.ToInt32(Me.txChannelID.Text.ToString)
+            m_nChannelID = Convert.ToInt32(Me.txChannelID.Text)
 
             'Pruefen, ob Pin-Code vom SIM Modul abgefragt wird und eingegeben werden muss
             If (Me.txModemPin.Text.Length > 0) Then
@@ -214,12 +210,12 @@ BMFError:
             End If
 
             'Prüfen, ob eine Telefonnummer vorhanden ist
-            If Me.txRufnummer.Text.ToString = "" Then
+            If Me.txRufnummer.Text = "" Then
                 MsgBox("Sie müssen eine Rufnummer eingeben!", MsgBoxStyle.OkOnly)
             Else
                 ' Verbindung aufbauen und Init String senden
 
-                strCommand = "atd" & Me.txRufnummer.Text.ToString & vbCrLf
+                strCommand = "atd" & Me.txRufnummer.Text & vbCrLf
                 ' The dial command is "atd", the number and CR LF, and its full length is passed.
                 ' For example, number "0123" gives 3 + 4 + 2 = 9 bytes.
                 lCommLength = strCommand.Length
@@ -228,7 +224,7 @@ BMFError:
                 lDelay = 1
 
                 If (CallingVariations.DFCWrite_Declare(m_nChannelID, strCommand, lCommLength, lWrittenBytes, lChannelError) = 0) Then
-                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), lChannelError, 0, m_Rec_buffer, m_Rec_buffer.Length)
+                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), lChannelError, 0, m_Rec_buffer, m_Rec_buffer.Length)
                     title = "DLL Link Typ = Declare"
                     Get_Error_Information(title, lChannelError, m_Rec_buffer, iMsgBoxTyp, errormsg)
                     Exit Sub
@@ -363,14 +359,11 @@ BMFError:
         Dim m_Channel_error As Integer
         Dim iMsgBoxTyp As MsgBoxStyle
         Dim m_Result As Integer
-        Dim bRetVal As Integer
 
         ' ---------- ------------------------------------------------
         '	Do the Init over function
         ' --------------------------------------------------------------
         Dim bFunction_Succsess As Boolean
-        Dim lRetVal As Integer
-        Dim anschl_nummer As Integer
 
         iMsgBoxTyp = MsgBoxStyle.Critical
         errormsg = ""
@@ -388,13 +381,13 @@ BMFError:
                             ' Convert.ToInt32 throws on empty or non-numeric text in txChannelID,
                             ' txBusNr, cbBaudRate, cbTimeout or TCPPort, and nothing here catches
                             ' it.
-                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 1, Me.cbComPort.Text, Convert.ToInt32(Me.cbBaudRate.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
-                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
+                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
+                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Baud = " & Me.cbBaudRate.Text & ", Timeout = " & Me.cbTimeout.Text & ", Ping = OK"
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
                                     DFComDLLSample.txtSampleState.Font = New System.Drawing.Font("Sans Serif", 8, FontStyle.Bold)
@@ -404,11 +397,11 @@ BMFError:
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
                                 Else
                                     'Connection geöffnet, aber Device ist nicht erreichbar.
-                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                                     ' The channel was closed just above, so m_nConnectState stays
                                     ' 0 and the next click tries to open again.
-                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über RS232!"
                                     title = "DLL Link Typ = Declare"
                                     Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
@@ -423,7 +416,7 @@ BMFError:
                         Else
                             ' The channel is closed by the number now in txChannelID, so that
                             ' field must not change while a channel is open.
-                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                             m_nConnectState = 0
                             Me.Open_Close.Text = "Open"
@@ -445,13 +438,13 @@ BMFError:
                         'RS232
                         'ANSI Funktionen testen
                         If m_nConnectState = 0 Then
-                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 1, Me.cbComPort.Text, Convert.ToInt32(Me.cbBaudRate.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                If CallingVariations.DFCCheckDevice_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
-                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
+                                If CallingVariations.DFCCheckDevice_ANSI(Convert.ToInt32(Me.txChannelID.Text), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
+                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Baud = " & Me.cbBaudRate.Text & ", Timeout = " & Me.cbTimeout.Text & ", Ping = OK"
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
                                     DFComDLLSample.txtSampleState.Font = New System.Drawing.Font("Sans Serif", 8, FontStyle.Bold)
@@ -461,9 +454,9 @@ BMFError:
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
                                 Else
                                     'Connection geöffnet, aber Device ist nicht erreichbar.
-                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
-                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über RS232!"
                                     title = "DLL Link Typ = ANSI"
                                     Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
@@ -472,7 +465,7 @@ BMFError:
                                 MessageBox.Show("Schnittstelle konnte nicht geöffnet werden!")
                             End If
                         Else
-                            CallingVariations.DFCComClose_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                            CallingVariations.DFCComClose_ANSI(Convert.ToInt32(Me.txChannelID.Text))
 
                             m_nConnectState = 0
                             Me.Open_Close.Text = "Open"
@@ -489,10 +482,6 @@ BMFError:
 
             Case CallType.NetTCP
                 bFunction_Succsess = False
-                lRetVal = 0
-                anschl_nummer = 0
-                bRetVal = 0
-                bFunction_Succsess = False
 
                 If bFunction_Succsess = False Then
                     Select Case m_nLinkDLLType
@@ -500,13 +489,13 @@ BMFError:
                             'Declare Functions testen
                             If m_nConnectState = 0 Then
 
-                                If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                                If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 3, Me.TargetIP.Text, Convert.ToInt32(Me.TCPPort.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                     'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
-                                        DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Port = " & Me.TCPPort.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
+                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
+                                        DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Port = " & Me.TCPPort.Text & ", Timeout = " & Me.cbTimeout.Text & ", Ping = OK"
                                         m_nConnectState = 1
                                         Me.Open_Close.Text = "Close"
                                         DFComDLLSample.txtSampleState.Font = New System.Drawing.Font("Sans Serif", 8, FontStyle.Bold)
@@ -516,9 +505,9 @@ BMFError:
                                         Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
                                     Else
                                         'Connection geöffnet, aber Device ist nicht erreichbar.
-                                        CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                        CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
-                                        CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                        CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                         errormsg = "Fehler bei Verbindungsaufbau über TCP/IP!"
                                         title = "DLL Link Typ = Declare"
                                         Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
@@ -530,7 +519,7 @@ BMFError:
 
                                 End If
                             Else
-                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                                 m_nConnectState = 0
                                 Me.Open_Close.Text = "Open"
@@ -551,13 +540,13 @@ BMFError:
                             'ANSI Funktionen testen
                             If m_nConnectState = 0 Then
 
-                                If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 3, Me.TargetIP.Text.ToString, Convert.ToInt32(Me.TCPPort.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                                If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 3, Me.TargetIP.Text, Convert.ToInt32(Me.TCPPort.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                     'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                     Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                     Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
 
-                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
-                                        DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Port = " & Me.TCPPort.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString & ", Ping = OK"
+                                    If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
+                                        DFComDLLSample.txtSampleState.Text = "Connect: " & Me.TargetIP.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Port = " & Me.TCPPort.Text & ", Timeout = " & Me.cbTimeout.Text & ", Ping = OK"
                                         m_nConnectState = 1
                                         Me.Open_Close.Text = "Close"
                                         DFComDLLSample.txtSampleState.Font = New System.Drawing.Font("Sans Serif", 8, FontStyle.Bold)
@@ -567,9 +556,9 @@ BMFError:
                                         Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
                                     Else
                                         'Connection geöffnet, aber Device ist nicht erreichbar.
-                                        CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                        CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
-                                        CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                        CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                         errormsg = "Fehler bei Verbindungsaufbau über TCP/IP!"
                                         title = "DLL Link Typ = ANSI"
                                         Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
@@ -579,7 +568,7 @@ BMFError:
                                     MessageBox.Show("Schnittstelle konnte nicht geöffnet werden!")
                                 End If
                             Else
-                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                                 m_nConnectState = 0
                                 Me.Open_Close.Text = "Open"
@@ -603,11 +592,11 @@ BMFError:
                         m_Result = 0
 
                         If m_nConnectState = 0 Then
-                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_Declare(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 1, Me.cbComPort.Text, Convert.ToInt32(Me.cbBaudRate.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
                                 Me.RichDataBox.AppendText("Kommunikationskanal öffnen: DFCComOpenIV()")
                                 Me.RichDataBox.AppendText(vbCrLf) 'Zeilenumbruch
-                                DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString
+                                DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Baud = " & Me.cbBaudRate.Text & ", Timeout = " & Me.cbTimeout.Text
                                 m_nConnectState = 1
                                 Me.Open_Close.Text = "Close"
                                 ' The dial button can be used only while a modem channel is open.
@@ -619,14 +608,14 @@ BMFError:
 
                                 ' The modem path does no DFCCheckDevice. The channel is marked
                                 ' open and the init string from txModemInit is sent right away.
-                                Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text.ToString), Me.txModemInit.Text.ToString, m_Result)
+                                Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text), Me.txModemInit.Text, m_Result)
 
                                 ' The second init with the factory-reset string runs only when the
                                 ' first one reported a reset (m_Result = 1) and bModemReset is
                                 ' set.
                                 If m_Result = 1 And bModemReset Then
                                     'Und noch mal als Reserve, bei manchen Modems notwendig
-                                    Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text.ToString), "at&f;at&f;at&f", m_Result)
+                                    Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text), "at&f;at&f;at&f", m_Result)
                                 End If
 
                                 If m_Result = 0 Then
@@ -635,16 +624,16 @@ BMFError:
 
                             Else
                                 'Connection geöffnet, aber Device ist nicht erreichbar.
-                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                                CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
-                                CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                 errormsg = "Fehler bei Verbindungsaufbau über Modem!"
                                 title = "DLL Link Typ = Declare"
                                 Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
 
                             End If
                         Else
-                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                             m_nConnectState = 0
                             Me.Open_Close.Text = "Open"
@@ -670,11 +659,11 @@ BMFError:
                         'ANSI Funktionen testen
                         If m_nConnectState = 0 Then
 
-                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text.ToString), Convert.ToInt32(Me.txBusNr.Text.ToString), 1, Me.cbComPort.Text.ToString, Convert.ToInt32(Me.cbBaudRate.Text.ToString), Convert.ToInt32(Me.cbTimeout.Text.ToString)) = 1 Then
+                            If CallingVariations.DFCComOpenIV_ANSI(Convert.ToInt32(Me.txChannelID.Text), Convert.ToInt32(Me.txBusNr.Text), 1, Me.cbComPort.Text, Convert.ToInt32(Me.cbBaudRate.Text), Convert.ToInt32(Me.cbTimeout.Text)) = 1 Then
                                 'Anzeige der OpenCom Daten und Bus Version im COM Sample Fenster
 
-                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
-                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text.ToString & ", Channel = " & Me.txChannelID.Text.ToString & ", Bus-Nr = " & Me.txBusNr.Text.ToString & ", Baud = " & Me.cbBaudRate.Text.ToString & ", Timeout = " & Me.cbTimeout.Text.ToString
+                                If CallingVariations.DFCCheckDevice_Declare(Convert.ToInt32(Me.txChannelID.Text), CallingVariations.MB_ADD_OFFLINE, m_Channel_error, 3) = 1 Then
+                                    DFComDLLSample.txtSampleState.Text = "Connect: " & Me.cbComPort.Text & ", Channel = " & Me.txChannelID.Text & ", Bus-Nr = " & Me.txBusNr.Text & ", Baud = " & Me.cbBaudRate.Text & ", Timeout = " & Me.cbTimeout.Text
                                     m_nConnectState = 1
                                     Me.Open_Close.Text = "Close"
                                     Me.Connection.Enabled = True
@@ -682,8 +671,8 @@ BMFError:
                                     DFComDLLSample.txtSampleState.ForeColor = Color.Green
                                 Else
                                     'Connection geöffnet, aber Device ist nicht erreichbar.
-                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
-                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                                    CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
+                                    CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über Modem!"
                                     title = "DLL Link Typ = ANSI"
                                     Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
@@ -694,7 +683,7 @@ BMFError:
                             End If
 
                         Else
-                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString))
+                            CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
 
                             m_nConnectState = 0
                             Me.Open_Close.Text = "Open"
@@ -906,7 +895,6 @@ BMFError:
         Dim a(0) As Char
         a(0) = Convert.ToChar(";")
 
-        m_CommLength = szInit.Length
         m_Delay = 1
         iMsgBoxTyp = MsgBoxStyle.Critical
         errormsg = ""
@@ -956,7 +944,7 @@ BMFError:
             ' bytes. A return of 0 from DFCWrite is handled as failure: the error is shown and the
             ' remaining commands are skipped.
             If (CallingVariations.DFCWrite_Declare(ComNum, KommaString, m_SendLength, m_WrittenBytes, m_Channel_error) = 0) Then
-                CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text.ToString), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
+                CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                 title = "Fehler beim Schreiben des AT-Kommandos!" & m_Modem_Init.GetValue(intLoopVariable).ToString
                 errormsg = "DLL Link Typ = Declare"
                 Get_Error_Information(errormsg, m_Channel_error, m_Err_Message, iMsgBoxTyp, title)
@@ -977,7 +965,7 @@ BMFError:
                         ' the Substring that logs the reply.
                         If m_Read > 0 Then
                             'Write im Log
-                            Write_Message(m_Modem_str.ToString.Substring(0, m_Read))
+                            Write_Message(m_Modem_str.Substring(0, m_Read))
                             m_Delay = 0
 
                         Else    'Modem RESET
@@ -987,7 +975,7 @@ BMFError:
                         End If
                     Else
                         'Write im Log
-                        Write_Message(m_Modem_str.ToString.Substring(0, m_Read))
+                        Write_Message(m_Modem_str.Substring(0, m_Read))
                         ' zur Sicherheit unbrauchbaren Puffer weiter Löschen
                         m_Modem_str = New String(Chr(0), m_Modem_str.Length)
                         m_Delay = 0
@@ -1021,7 +1009,7 @@ BMFError:
             Connect_by_Type(m_nCommType)
 
         Else
-            Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text.ToString), Me.txModemInit.Text.ToString, nResult)
+            Do_Init_Modem(Convert.ToInt32(Me.txChannelID.Text), Me.txModemInit.Text, nResult)
 
         End If
 
@@ -1049,7 +1037,7 @@ BMFError:
         ' Both lists are filled in the same order, so the subnet at an index belongs to the
         ' address at that index. An index of -1 clears the subnet selection.
         cbSubnet.SelectedIndex = index
-        TargetIP.Text = cbLocalIP.Text.ToString.Substring(0, cbLocalIP.Text.LastIndexOf(".") + 1) & "1"
+        TargetIP.Text = cbLocalIP.Text.Substring(0, cbLocalIP.Text.LastIndexOf(".") + 1) & "1"
     End Sub
 
     Private Sub cbSubnet_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSubnet.SelectedIndexChanged
