@@ -173,7 +173,7 @@ BMFError:
     Private Sub Click_Connection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Connection.Click
         'Ziffernkombination waehlen
         Dim errormsg As String
-        Dim title As String
+        Dim linkTyp As String
         Dim lChannelError As Integer
         Dim lWrittenBytes As Integer
         Dim strCommand As String
@@ -189,7 +189,7 @@ BMFError:
         Dim m_Modem_str As New String(Chr(0), 26)
 
         lChannelError = 0
-        title = ""
+        linkTyp = ""
         errormsg = ""
 
         iMsgBoxTyp = MsgBoxStyle.Critical
@@ -225,8 +225,8 @@ BMFError:
 
                 If (CallingVariations.DFCWrite_Declare(m_nChannelID, strCommand, lCommLength, lWrittenBytes, lChannelError) = 0) Then
                     CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), lChannelError, 0, m_Rec_buffer, m_Rec_buffer.Length)
-                    title = "DLL Link Typ = Declare"
-                    Get_Error_Information(title, lChannelError, m_Rec_buffer, iMsgBoxTyp, errormsg)
+                    linkTyp = "DLL Link Typ = Declare"
+                    Get_Error_Information(linkTyp, lChannelError, m_Rec_buffer, iMsgBoxTyp, errormsg)
                     Exit Sub
                 Else
                     Me.RichDataBox.AppendText("Senden von ATD0xyz...: DFCWrite()")
@@ -355,7 +355,7 @@ BMFError:
     Private Sub Connect_by_Type(ByVal pState As Integer)
         Dim m_Err_Message As New String(Chr(0), 256)
         Dim errormsg As String
-        Dim title As String
+        Dim linkTyp As String
         Dim m_Channel_error As Integer
         Dim iMsgBoxTyp As MsgBoxStyle
         Dim m_Result As Integer
@@ -367,7 +367,7 @@ BMFError:
 
         iMsgBoxTyp = MsgBoxStyle.Critical
         errormsg = ""
-        title = ""
+        linkTyp = ""
 
         m_nLinkDLLType = DLL_LinkType.DLL_Decl
 
@@ -403,8 +403,8 @@ BMFError:
                                     ' 0 and the next click tries to open again.
                                     CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über RS232!"
-                                    title = "DLL Link Typ = Declare"
-                                    Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                    linkTyp = "DLL Link Typ = Declare"
+                                    Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
                                 End If
 
                             Else
@@ -458,8 +458,8 @@ BMFError:
 
                                     CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über RS232!"
-                                    title = "DLL Link Typ = ANSI"
-                                    Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                    linkTyp = "DLL Link Typ = ANSI"
+                                    Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
                                 End If
                             Else
                                 MessageBox.Show("Schnittstelle konnte nicht geöffnet werden!")
@@ -509,8 +509,8 @@ BMFError:
 
                                         CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                         errormsg = "Fehler bei Verbindungsaufbau über TCP/IP!"
-                                        title = "DLL Link Typ = Declare"
-                                        Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                        linkTyp = "DLL Link Typ = Declare"
+                                        Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
 
                                     End If
 
@@ -560,8 +560,8 @@ BMFError:
 
                                         CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                         errormsg = "Fehler bei Verbindungsaufbau über TCP/IP!"
-                                        title = "DLL Link Typ = ANSI"
-                                        Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                        linkTyp = "DLL Link Typ = ANSI"
+                                        Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
                                     End If
 
                                 Else
@@ -628,8 +628,8 @@ BMFError:
 
                                 CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                 errormsg = "Fehler bei Verbindungsaufbau über Modem!"
-                                title = "DLL Link Typ = Declare"
-                                Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                linkTyp = "DLL Link Typ = Declare"
+                                Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
 
                             End If
                         Else
@@ -674,8 +674,8 @@ BMFError:
                                     CallingVariations.DFCComClose_Declare(Convert.ToInt32(Me.txChannelID.Text))
                                     CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
                                     errormsg = "Fehler bei Verbindungsaufbau über Modem!"
-                                    title = "DLL Link Typ = ANSI"
-                                    Get_Error_Information(title, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
+                                    linkTyp = "DLL Link Typ = ANSI"
+                                    Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
 
                                 End If
                             Else
@@ -871,8 +871,8 @@ BMFError:
     Private Sub Do_Init_Modem(ByVal ComNum As Integer, ByVal szInit As String, ByRef nResult As Integer)
         Dim m_Err_Message As New String(Chr(0), 256)
 
+        Dim linkTyp As String
         Dim errormsg As String
-        Dim title As String
         Dim m_Channel_error As Integer
         Dim iMsgBoxTyp As MsgBoxStyle
 
@@ -897,8 +897,8 @@ BMFError:
 
         m_Delay = 1
         iMsgBoxTyp = MsgBoxStyle.Critical
+        linkTyp = ""
         errormsg = ""
-        title = ""
         n_true = True
 
         'Zerlegen des Stringfeldes am ";", falls vorhanden
@@ -945,9 +945,9 @@ BMFError:
             ' remaining commands are skipped.
             If (CallingVariations.DFCWrite_Declare(ComNum, KommaString, m_SendLength, m_WrittenBytes, m_Channel_error) = 0) Then
                 CallingVariations.DFCGetErrorText_Declare(Convert.ToInt32(Me.txChannelID.Text), m_Channel_error, 0, m_Err_Message, m_Err_Message.Length)
-                title = "Fehler beim Schreiben des AT-Kommandos!" & m_Modem_Init.GetValue(intLoopVariable).ToString
-                errormsg = "DLL Link Typ = Declare"
-                Get_Error_Information(errormsg, m_Channel_error, m_Err_Message, iMsgBoxTyp, title)
+                errormsg = "Fehler beim Schreiben des AT-Kommandos!" & m_Modem_Init.GetValue(intLoopVariable).ToString
+                linkTyp = "DLL Link Typ = Declare"
+                Get_Error_Information(linkTyp, m_Channel_error, m_Err_Message, iMsgBoxTyp, errormsg)
                 Exit Sub
             Else
                 Me.RichDataBox.AppendText("Senden von AT-Kommandos: DFCWrite()")
