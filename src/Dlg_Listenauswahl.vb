@@ -78,7 +78,7 @@ Partial Public Class Dlg_Listenauswahl
                     ' compared case-sensitively with LiName up to its first Chr(0). A LiName
                     ' without Chr(0) makes IndexOf return -1 and Substring throw.
                     If String.Compare(lInfo.Name.Substring(0, lInfo.Name.Length() - 4), _
-                       STL(k).LiName.Substring(0, STL(k).LiName.IndexOf(Chr(0))) _
+                       ListName(STL(k)) _
                     ) = 0 Then
                         ' The full path is stored on each matching definition.
                         STL(k).LiPath = lInfo.FullName
